@@ -57,4 +57,96 @@ Partial Public Class QSFPDropDown
 
     End Sub
 
+    ''' <summary>
+    ''' Returns 1 when the wrapper reports a module on the QSFP detection target, otherwise 0.
+    ''' </summary>
+    Public Function DetectDeviceInserted() As Byte
+        If DLLWrapper.Wrapper_DetectDeviceInserted(GlobalVars.DETECT_QSFP) = True Then
+            Return 1
+        Else
+            Return 0
+        End If
+    End Function
+
+    Private Sub ComboBox_SelectSFPType_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox_SelectSFPType.DrawItem
+        Dim myBrush As Brush = Brushes.White
+        Dim i As Integer
+        ' Index is -1 when no item is selected; item 0 is drawn instead, so the list must hold at
+        ' least one item.
+        If e.Index >= 0 Then
+            i = e.Index
+        Else
+            i = 0
+        End If
+        e.DrawBackground()  'Draw the background of the ComboBox control for each item.
+        e.Graphics.DrawString(ComboBox_SelectSFPType.Items(i).ToString(), e.Font, myBrush, e.Bounds, StringFormat.GenericDefault) 'Draw the current item text
+        e.DrawFocusRectangle()
+    End Sub
+
+    Private Sub ComboBox_QSFPSubType_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox_QSFPSubType.DrawItem
+        Dim myBrush As Brush = Brushes.White
+        Dim i As Integer
+        ' Index is -1 when no item is selected; item 0 is drawn instead, so the list must hold at
+        ' least one item.
+        If e.Index >= 0 Then
+            i = e.Index
+        Else
+            i = 0
+        End If
+        e.DrawBackground()  'Draw the background of the ComboBox control for each item.
+        e.Graphics.DrawString(ComboBox_QSFPSubType.Items(i).ToString(), e.Font, myBrush, e.Bounds, StringFormat.GenericDefault) 'Draw the current item text
+        e.DrawFocusRectangle()
+    End Sub
+
+    ''' <summary>
+    ''' Codes the inserted QSFP as the chosen type on upper page 00h: its vendor name (bytes
+    ''' 148-163), the sub-type as vendor PN (bytes 168-183) while the sub-type list shows, and
+    ''' CC_BASE (byte 191, over bytes 128-190).
+    ''' </summary>
+    Private Sub Button_Proceed_Click(sender As Object, e As EventArgs) Handles Button_Proceed.Click
+        If DetectDeviceInserted() = 0 Then
+            Label_XFPAutoCodingMessage.Text = "No QSFP Device Inserted..."
+            Return
+        End If
+        ShowWriting(True)
+        Wrapper_SetQSFPPageNumber(0)
+        Dim page() As Byte = Wrapper_AccessDevice(V2QSFPID, V2READ, 0, 0, 0, 0, 0)
+        Dim failure As String = ""
+        If page(256) <> 1 Then
+            failure = "READING DEVICE FAILED..."
+        ElseIf page(128) = &H18 Then
+            failure = "Device Inserted is QSFP-DD, not QSFP..."
+        End If
+        If failure <> "" Then
+            ShowWriting(False)
+            Label_XFPAutoCodingMessage.Text = failure
+            Return
+        End If
+        Dim addresses As IEnumerable(Of Integer) = Enumerable.Range(148, 16)
+        SFPDropDownOptions.PutTypeName(page, 148, ComboBox_SelectSFPType.Text)
+        If ComboBox_QSFPSubType.Visible Then
+            SFPDropDownOptions.PutTypeName(page, 168, ComboBox_QSFPSubType.Text)
+            addresses = addresses.Concat(Enumerable.Range(168, 16))
+        End If
+        page(191) = SFPDropDownOptions.CheckCode(page, 128, 190)
+        SFPDropDownOptions.WriteCodedBytes(V2QSFPID, page, addresses.Concat({191}), ProgressBar1, LabelProgress)
+        ShowWriting(False)
+        Label_XFPAutoCodingMessage.Text = "Coding complete..."
+    End Sub
+
+    ''' <summary>
+    ''' Shows the progress controls in place of the type label while a write runs, and hides them
+    ''' again after it.
+    ''' </summary>
+    Private Sub ShowWriting(ByVal writing As Boolean)
+        Button_Proceed.Enabled = Not writing
+        Label_SelectSFPType.Visible = Not writing
+        Label_WritingInProgress.Visible = writing
+        Label1.Visible = writing
+        Label2.Visible = writing
+        ProgressBar1.Visible = writing
+        LabelProgress.Visible = writing
+        Me.Refresh()
+    End Sub
+
 End Class

@@ -1,6 +1,13 @@
 Partial Public Class QSFPDropDown
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+
+    End Sub
+
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -330,7 +337,7 @@ Partial Public Class QSFPDropDown
         ZipAndEmailProj.Show()
     End Sub
 
-    Private Sub QSFPDropDown_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub QSFPDropDown_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ComboBox_SelectSFPType.BackColor = ColorTranslator.FromHtml("#121a23")
         ComboBox_QSFPSubType.BackColor = ColorTranslator.FromHtml("#121a23")
         Label_XFPAutoCodingMessage.ForeColor = ColorTranslator.FromHtml("#bfc2c2")
@@ -359,7 +366,7 @@ Partial Public Class QSFPDropDown
         ProgressBar1.Visible = False
     End Sub
 
-    Private Sub QSFPDropDown_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub QSFPDropDown_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Closing this screen ends the whole application, including screens only hidden by the
         ' arrows.
         Application.Exit()

@@ -5,6 +5,13 @@ Imports System.Timers
 Partial Public Class SFPDropDownOptions
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+
+    End Sub
+
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -344,7 +351,7 @@ Partial Public Class SFPDropDownOptions
 
     End Sub
 
-    Private Sub SFPDropDownOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SFPDropDownOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Colours and Styling
         ComboBox_SelectSFPType.BackColor = System.Drawing.ColorTranslator.FromHtml("#121a23") 'Change combobox back colour
