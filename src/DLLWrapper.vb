@@ -289,8 +289,9 @@ Public Class DLLWrapper
 
                 ' ***calculate checksum***
                 Dim chk As Integer = 0
-                ' Checksum covers length, device address and register.
-                chk = (sendbuffer(2) + sendbuffer(3) + sendbuffer(4))
+                ' Checksum covers length, device address and register, summed as an Integer so that it can
+                ' pass 255 before masking.
+                chk = (CInt(sendbuffer(2)) + sendbuffer(3) + sendbuffer(4))
                 sendbuffer(18) = chk And &HFF   'make sure checksum doesn't exceed 1 byte
 
                 _stream.Write(sendbuffer)
@@ -388,8 +389,9 @@ Public Class DLLWrapper
 
             ' ***calculate checksum***
             Dim chk As Integer = 0
-            ' Checksum covers length, device address, register and data byte.
-            chk = (sendbuffer(2) + sendbuffer(3) + sendbuffer(4) + sendbuffer(5))
+            ' Checksum covers length, device address, register and data byte, summed as an Integer so
+            ' that it can pass 255 before masking.
+            chk = (CInt(sendbuffer(2)) + sendbuffer(3) + sendbuffer(4) + sendbuffer(5))
             sendbuffer(18) = chk And &HFF   'make sure checksum doesn't exceed 1 byte
 
             _stream.Write(sendbuffer)
