@@ -35,6 +35,11 @@ Public Class Mainfrm
     Private fileName As String = ""
     Private pages As New List(Of BinaryFileSinglePageContents)
 
+    Public Sub New()
+        ' The warning step places this form, and the progress dialog takes its location.
+        Me.StartPosition = FormStartPosition.Manual
+    End Sub
+
     ''' <summary>
     ''' Reads the file and keeps its pages for the write. Returns 0 for a good file, else the
     ''' binary file step's error code: 1 size, 2 page type, 7 password flag, 3 past address 255,

@@ -130,11 +130,10 @@ Partial Public Class SFPDropDownOptions
     Private Sub ShowWriting(ByVal writing As Boolean)
         Button_Proceed.Enabled = Not writing
         Label_SelectSFPType.Visible = Not writing
-        Label_WritingInProgress.Visible = writing
-        Label1.Visible = writing
-        Label2.Visible = writing
-        ProgressBar1.Visible = writing
-        LabelProgress.Visible = writing
+        For Each progressControl As Control In {Label_WritingInProgress, Label1, Label2, ProgressBar1, LabelProgress}
+            progressControl.Visible = writing
+            progressControl.Refresh()
+        Next
         Me.Refresh()
     End Sub
 
