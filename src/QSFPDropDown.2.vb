@@ -68,7 +68,12 @@ Partial Public Class QSFPDropDown
         End If
     End Function
 
-    Private Sub ComboBox_SelectSFPType_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox_SelectSFPType.DrawItem
+    ''' <summary>
+    ''' Draws the items of both lists as SFPDropDownOptions' lists are drawn: white text on the dark
+    ''' back colour set on load.
+    ''' </summary>
+    Private Sub ComboBox_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox_SelectSFPType.DrawItem, ComboBox_QSFPSubType.DrawItem
+        Dim list As ComboBox = sender
         Dim myBrush As Brush = Brushes.White
         Dim i As Integer
         ' Index is -1 when no item is selected; item 0 is drawn instead, so the list must hold at
@@ -79,22 +84,7 @@ Partial Public Class QSFPDropDown
             i = 0
         End If
         e.DrawBackground()  'Draw the background of the ComboBox control for each item.
-        e.Graphics.DrawString(ComboBox_SelectSFPType.Items(i).ToString(), e.Font, myBrush, e.Bounds, StringFormat.GenericDefault) 'Draw the current item text
-        e.DrawFocusRectangle()
-    End Sub
-
-    Private Sub ComboBox_QSFPSubType_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox_QSFPSubType.DrawItem
-        Dim myBrush As Brush = Brushes.White
-        Dim i As Integer
-        ' Index is -1 when no item is selected; item 0 is drawn instead, so the list must hold at
-        ' least one item.
-        If e.Index >= 0 Then
-            i = e.Index
-        Else
-            i = 0
-        End If
-        e.DrawBackground()  'Draw the background of the ComboBox control for each item.
-        e.Graphics.DrawString(ComboBox_QSFPSubType.Items(i).ToString(), e.Font, myBrush, e.Bounds, StringFormat.GenericDefault) 'Draw the current item text
+        e.Graphics.DrawString(list.Items(i).ToString(), e.Font, myBrush, e.Bounds, StringFormat.GenericDefault) 'Draw the current item text
         e.DrawFocusRectangle()
     End Sub
 
