@@ -76,15 +76,15 @@ Partial Public Class QSFPDropDown
         Dim list As ComboBox = sender
         Dim myBrush As Brush = Brushes.White
         Dim i As Integer
-        ' Index is -1 when no item is selected; item 0 is drawn instead, so the list must hold at
-        ' least one item.
+        ' Index is -1 when no item is selected; item 0 is drawn instead, and no text when the list
+        ' is empty (the emptied sub-type list is still painted).
         If e.Index >= 0 Then
             i = e.Index
         Else
             i = 0
         End If
         e.DrawBackground()  'Draw the background of the ComboBox control for each item.
-        e.Graphics.DrawString(list.Items(i).ToString(), e.Font, myBrush, e.Bounds, StringFormat.GenericDefault) 'Draw the current item text
+        If i < list.Items.Count Then e.Graphics.DrawString(list.Items(i).ToString(), e.Font, myBrush, e.Bounds, StringFormat.GenericDefault) 'Draw the current item text
         e.DrawFocusRectangle()
     End Sub
 

@@ -61,16 +61,23 @@ Public Class TypeStepTests
     End Sub
 
     ''' <summary>
-    ''' Chooses the type (and sub-type) on the QSFP type step, presses Proceed and returns the
-    ''' coding message.
+    ''' Chooses each type in turn on the QSFP type step, shown and with its messages handled, as a
+    ''' user does (the list drops over the sub-type list and closes before the type changes), then
+    ''' the sub-type, presses Proceed and returns the coding message.
     ''' </summary>
-    Private Shared Function CodeQSFP(ByVal typeName As String, Optional ByVal subType As String = Nothing) As String
+    Private Shared Function CodeQSFP(ByVal typeNames() As String, Optional ByVal subType As String = Nothing) As String
         Dim message As String = ""
         OnUIThread(Sub()
                        Assert.True(DLLWrapper.Wrapper_InitOpticsLibrary())
                        Dim typeStep = Steps.QSFPDropDown
                        typeStep.Show()
-                       typeStep.ComboBox_SelectSFPType.SelectedItem = typeName
+                       For Each typeName As String In typeNames
+                           typeStep.ComboBox_SelectSFPType.DroppedDown = True
+                           Application.DoEvents()
+                           typeStep.ComboBox_SelectSFPType.DroppedDown = False
+                           typeStep.ComboBox_SelectSFPType.SelectedItem = typeName
+                           Application.DoEvents()
+                       Next
                        If subType IsNot Nothing Then
                            typeStep.ComboBox_QSFPSubType.SelectedItem = subType
                        End If
@@ -86,7 +93,7 @@ Public Class TypeStepTests
     Public Sub ProceedCodesTheQSFPAsTheChosenTypeAndSubType()
         Dim image() As Byte = QSFPImage(&H0D)
         Dim modulePath As String = InsertModule(image)
-        Assert.Equal("Coding complete...", CodeQSFP("Juniper 40G", "40G LR (1x40G)"))
+        Assert.Equal("Coding complete...", CodeQSFP({"Juniper 40G"}, "40G LR (1x40G)"))
         Dim coded() As Byte = File.ReadAllBytes(modulePath)
         Assert.Equal(Ascii("Juniper 40G     "), coded.Skip(148).Take(16))
         Assert.Equal(Ascii("40G LR (1x40G)  "), coded.Skip(168).Take(16))
@@ -95,18 +102,22 @@ Public Class TypeStepTests
         Assert.Equal(image.Skip(164).Take(4), coded.Skip(164).Take(4))
         Assert.Equal(image.Skip(184).Take(7), coded.Skip(184).Take(7))
         Assert.Equal(image.Skip(192), coded.Skip(192))
+
+        ' Another type after "Juniper 40G" empties the sub-type list, which is still painted.
+        Assert.Equal("Coding complete...", CodeQSFP({"Juniper 40G", "Mellanox", "Dell"}))
+        Assert.Equal(Ascii("Dell            "), File.ReadAllBytes(modulePath).Skip(148).Take(16))
     End Sub
 
     <Fact>
     Public Sub ProceedLeavesAnEmptyCageOrAQSFPDDAlone()
         Dim sfp() As Byte = SFPImage()
         Dim modulePath As String = InsertModule(sfp)
-        Assert.Equal("No QSFP Device Inserted...", CodeQSFP("Cisco"))
+        Assert.Equal("No QSFP Device Inserted...", CodeQSFP({"Cisco"}))
         Assert.Equal(sfp, File.ReadAllBytes(modulePath))
 
         Dim qsfpdd() As Byte = QSFPImage(&H18)
         modulePath = InsertModule(qsfpdd)
-        Assert.Equal("Device Inserted is QSFP-DD, not QSFP...", CodeQSFP("Cisco"))
+        Assert.Equal("Device Inserted is QSFP-DD, not QSFP...", CodeQSFP({"Cisco"}))
         Assert.Equal(qsfpdd, File.ReadAllBytes(modulePath))
     End Sub
 
