@@ -29,10 +29,17 @@ Public Class BinaryFileTests
         Return Enumerable.Range(0, count).Select(Function(i) CByte((seed + i * 3) And &HFF)).ToArray()
     End Function
 
-    Private Shared Function Check(ByVal ParamArray records()() As Byte) As Byte
+    ''' <summary>
+    ''' Writes the records, one after another, to a new file and returns its path.
+    ''' </summary>
+    Private Shared Function SaveFile(ByVal records()() As Byte) As String
         Dim fileName As String = Path.GetTempFileName()
         File.WriteAllBytes(fileName, records.SelectMany(Function(r) r).ToArray())
-        Return New Mainfrm().CheckFileAndLoadContents(fileName)
+        Return fileName
+    End Function
+
+    Private Shared Function Check(ByVal ParamArray records()() As Byte) As Byte
+        Return New Mainfrm().CheckFileAndLoadContents(SaveFile(records))
     End Function
 
     <Fact>
@@ -54,8 +61,7 @@ Public Class BinaryFileTests
     ''' returns the binary file step's status line.
     ''' </summary>
     Private Shared Function WriteThroughSteps(ByVal ParamArray records()() As Byte) As String
-        Dim fileName As String = Path.GetTempFileName()
-        File.WriteAllBytes(fileName, records.SelectMany(Function(r) r).ToArray())
+        Dim fileName As String = SaveFile(records)
         Dim status As String = ""
         OnUIThread(Sub()
                        Assert.True(DLLWrapper.Wrapper_InitOpticsLibrary())
@@ -77,9 +83,7 @@ Public Class BinaryFileTests
 
         OnUIThread(Sub()
                        Dim fileStep = Steps.LicenseKey
-                       Dim tooShort As String = Path.GetTempFileName()
-                       File.WriteAllBytes(tooShort, New Byte(99) {})
-                       fileStep.ShowMe(tooShort)
+                       fileStep.ShowMe(SaveFile({New Byte(99) {}}))
                        fileStep.Button5.PerformClick()
                        Assert.Equal("Invalid file size...", fileStep.Label_StatusMessage.Text)
                        Assert.False(Steps.warning.Visible)

@@ -12,11 +12,18 @@ Public Class DiagnosticsTests
     Private Const MAILDIR_NEW As String = "/tmp/starpod-mail/Maildir/new"
 
     ''' <summary>
+    ''' The message files in the mail stand-in's Maildir.
+    ''' </summary>
+    Private Shared Function Mails() As String()
+        Return If(Directory.Exists(MAILDIR_NEW), Directory.GetFiles(MAILDIR_NEW), New String() {})
+    End Function
+
+    ''' <summary>
     ''' Sends the module as the chosen kind and returns the status line and the new message (Nothing
     ''' when none arrived).
     ''' </summary>
     Private Shared Function Send(ByVal kind As String, ByVal address As String) As String()
-        Dim before As New HashSet(Of String)(If(Directory.Exists(MAILDIR_NEW), Directory.GetFiles(MAILDIR_NEW), New String() {}))
+        Dim before As New HashSet(Of String)(Mails())
         Dim status As String = ""
         OnUIThread(Sub()
                        Assert.True(DravaVo.DLLWrapper.Wrapper_InitOpticsLibrary())
@@ -28,7 +35,7 @@ Public Class DiagnosticsTests
                        diagnostics.Button_Send.PerformClick()
                        status = diagnostics.Label_StatusVal.Text
                    End Sub)
-        Dim arrived = If(Directory.Exists(MAILDIR_NEW), Directory.GetFiles(MAILDIR_NEW), New String() {}).Where(Function(f) Not before.Contains(f)).ToArray()
+        Dim arrived = Mails().Where(Function(f) Not before.Contains(f)).ToArray()
         Assert.True(arrived.Length <= 1)
         Return {status, If(arrived.Length = 1, File.ReadAllText(arrived(0)), Nothing)}
     End Function
@@ -68,7 +75,7 @@ Public Class DiagnosticsTests
         Assert.NotNull(message)
         Assert.Contains("To: helpdesk@vendor.example", message)
         Assert.Contains("Subject: " & subject, message)
-                For Each expected In {"tech@customer.example", "Link drops after an hour", partNumber, serialNumber}
+        For Each expected In {"tech@customer.example", "Link drops after an hour", partNumber, serialNumber}
             Assert.Contains(expected, message)
         Next
     End Sub
