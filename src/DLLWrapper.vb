@@ -31,7 +31,9 @@ Public Class DLLWrapper
     ''' <remarks></remarks>
     Public Shared Function Wrapper_InitOpticsLibrary() As Boolean
         ' Only a device matching both VID and PID is used. Init succeeds only if the stream opens
-        ' and the box acknowledges driving MOD_SEL low.
+        ' and the box acknowledges driving MOD_SEL low. A stream left open by an earlier init is
+        ' closed first.
+        If _stream IsNot Nothing Then _stream.Close()
         _device = DeviceList.Local.GetHidDeviceOrNull(VID, PID)
         If _device IsNot Nothing Then
             If _device.TryOpen(_stream) Then

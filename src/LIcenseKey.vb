@@ -7,6 +7,7 @@ Public Class LicenseKey
 
     Public key As String
     Dim strFileName As String = ""
+    Dim ToolTip1 As New ToolTip()
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
@@ -135,8 +136,6 @@ Public Class LicenseKey
 
         If [OF].ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            Dim ToolTip1 As New ToolTip()
-
             ' Only an OK result replaces strFileName, so cancelling keeps the earlier choice for
             ' Button5.
             strFileName = [OF].FileName
@@ -160,8 +159,6 @@ Public Class LicenseKey
 
             ' An empty name keeps the current selection, but the form is still shown.
             If fileName <> "" Then
-
-                Dim ToolTip1 As New ToolTip()
 
                 strFileName = fileName
                 Label_SelectedFilePath.Text = Path.GetFileName(fileName)

@@ -25,7 +25,7 @@ Public Class ProgressDialog
         If (Me.ProgressBar1.InvokeRequired) Then
             Me.ProgressBar1.BeginInvoke(New DelegateUpdate(AddressOf UpdateDelegateImpl), New Object() {(progress)})
         Else
-            Me.ProgressBar1.Value = progress
+            UpdateDelegateImpl(progress)
         End If
     End Sub
 #End Region

@@ -400,13 +400,13 @@ Public Class ZipAndEmailProj
         Dim SFP_Options() As String = {"[Linear Receiver Output Implemented (see SFF-8431)." & System.Environment.NewLine & "Value of zero identifies a conventional limiting (or unspecified) receiver output. Value of one identifies" & System.Environment.NewLine & "a linear receiver output.]", "[Power Level Declaration (see SFF-8431)." & System.Environment.NewLine & "Value of zero identifies Power Level 1 (or unspecified) requirements." & System.Environment.NewLine & "Value of one identifies Power Level 2 requirement." & System.Environment.NewLine & "See Table 8-7 and Table 10-1 for control, status, timing." & System.Environment.NewLine & "See Bit 5 for Power Level 3 declaration.]", "[Cooled Transceiver Declaration (see SFF-8431)." & System.Environment.NewLine & "Value of zero identifies a conventional uncooled (or unspecified) laser implementation. Value of one" & System.Environment.NewLine & "identifies a cooled laser transmitter implementation.]", "[Retimer or CDR indicator. A value of 1 indicates that the transceiver has an internal retimer or Clock" & System.Environment.NewLine & "and Data Recovery (CDR) circuit.]", "[Paging implemented indicator. A value of 1 indicates that paging is implemented and byte 127d of" & System.Environment.NewLine & "device address A2h is used for page selection.]", "[High Power Level Declaration (see SFF-8431 Addendum)" & System.Environment.NewLine & "Value of zero identifies standard Power Levels 1 and 2 as indicated by bit 1." & System.Environment.NewLine & "Value of one identifies Power Level 3 requirement.]", "[Unallocated]", "[Unallocated]", "[Unallocated]", "[Loss of Signal implemented, signal as defined in SFP MSA" & System.Environment.NewLine & "(often called ""Rx_LOS"").]", "[Loss of Signal implemented, signal inverted from standard definition in SFP MSA (often called ""Signal" & System.Environment.NewLine & "Detect"")." & System.Environment.NewLine & "NOTE: This is not standard SFP/GBIC behavior and should be avoided, since non-interoperable" & System.Environment.NewLine & "behavior results.]", "[TX_FAULT signal implemented. (See SFP MSA)]", "[TX_DISABLE is implemented and disables the high speed serial output.]", "[RATE_SELECT functionality is implemented" & System.Environment.NewLine & "NOTE: Lack of implementation does not indicate lack of simultaneous compliance with multiple" & System.Environment.NewLine & "standard rates. Compliance with particular standards should be determined from Transceiver Code" & System.Environment.NewLine & "Section (Table 5-3). Refer to Table 5-6 for Rate_Select functionality type identifiers.]", "[Tunable transmitter technology. A value of 1 indicates that the transmitter wavelength/frequency is" & System.Environment.NewLine & "tunable in accordance with SFF-8690.]", "[Receiver decision threshold implemented. A value of 1 indicates that RDT is implemented.]"}
         Dim SFP_Options_short As Int16
         ' Byte 65 is the high half and byte 64 the low half. The shift is done in Int16, so a high
-        ' byte of 0x80 or more makes the word negative. The bit tests are unaffected because only
-        ' bits 1 to 13 are read.
+        ' byte of 0x80 or more makes the word negative. The bit tests are unaffected because the
+        ' shift keeps the sign bits above the bit that is read.
         SFP_Options_short = (CShort(SFPbytes(65)) << 8) Or SFPbytes(64)
-        ' Entry i of SFP_Options is printed when bit i of the combined word is set, for bits 1 to
-        ' 13 only. For example, bytes 65 = 0x00 and 64 = 0x1A give 0x001A, which prints entries 1,
+        ' Entry i of SFP_Options is printed when bit i of the combined word is set, for all 16
+        ' bits. For example, bytes 65 = 0x00 and 64 = 0x1A give 0x001A, which prints entries 1,
         ' 3 and 4.
-        For i As Byte = 1 To 13
+        For i As Byte = 0 To 15
             If ((SFP_Options_short >> (i And 15)) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & SFP_Options(i)
             End If
@@ -530,9 +530,9 @@ Public Class ZipAndEmailProj
             parsedstring = parsedstring & " [IntL = LOW]"
         End If
         If (QSFPbytes(2) And CInt(4)) = 4 Then
-            parsedstring = parsedstring & " [Flat_mem = paging]"
-        Else
             parsedstring = parsedstring & " [Flat_mem = page 0 only]"
+        Else
+            parsedstring = parsedstring & " [Flat_mem = paging]"
         End If
         parsedstring = parsedstring & System.Environment.NewLine
 

@@ -136,9 +136,14 @@ Public Class DiagnosticsTests
         Assert.Contains("00-00 00-00 1 Identifier -- 0x03 -- SFP or SFP+", report)
         Assert.Contains("20-35 14-23 16 Vendor name -- OLD VENDOR      ", report)
 
-        report = diagnostics.ParseQSFP(QSFPImage(&H0D))
+        Dim qsfp() As Byte = QSFPImage(&H0D)
+        report = diagnostics.ParseQSFP(qsfp)
         Assert.Contains("00-00 00-00 1 Identifier -- 0x0D -- QSFP+", report)
         Assert.Contains("148-163 94-A3 16 Vendor name -- OLD VENDOR      ", report)
+        Assert.Contains("[Flat_mem = paging]", report)
+        ' Status bit 2 marks flat memory, upper page 00h only.
+        qsfp(2) = &H04
+        Assert.Contains("[Flat_mem = page 0 only]", diagnostics.ParseQSFP(qsfp))
 
         Dim page(255) As Byte
         page(0) = &H18

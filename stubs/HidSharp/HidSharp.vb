@@ -55,11 +55,17 @@ Public Class HidStream
 
     Public Property ReadTimeout As Integer
 
+    Private closed As Boolean
+
     Public ReadOnly Property CanRead As Boolean
         Get
-            Return True
+            Return Not closed
         End Get
     End Property
+
+    Public Sub Close()
+        closed = True
+    End Sub
 
     ''' <summary>
     ''' Takes one 19-byte command frame and queues the box's 8-byte reports for it.
