@@ -27,7 +27,7 @@ Public Class Crc32
         Dim temp As UInt32 = 0
         ' Each of the 256 entries is one byte value shifted through eight polynomial steps.
         For i As UInteger = 0 To table.Length - 1
-            temp = CType(i, UInt32)
+            temp = i
             For j As Integer = 8 To 1 Step -1
                 If (temp And 1) = 1 Then
                     temp = (temp >> 1) Xor poly

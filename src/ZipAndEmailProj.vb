@@ -168,7 +168,7 @@ Public Class ZipAndEmailProj
         ' and 4 and prints "[1X Copper Active]" and "[10G Base-SR]". The same mapping is used by
         ' every bit-table loop in this file.
         For i As Byte = 0 To 7
-            If ((SFPbytes(3) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(3) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & Transceiver3PortType(i)
             End If
         Next
@@ -177,7 +177,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "04-04 04-04 1 Transceiver(4) -- 0x" & SFPbytes(4).ToString("X2") & " -- "
         Dim Transceiver4PortType() As String = {"[OC-48, short reach*2]", "[OC-48, intermediate reach *2]", "[OC-48, long reach*2]", "[SONET reach specifier bit 2]", "[SONET reach specifier bit 1]", "[OC-192, short reach *2]", "[ESCON SMF, 1310nm Laser]", "[ESCON MMF, 1310nm LED]"}
         For i As Byte = 0 To 7
-            If ((SFPbytes(4) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(4) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & Transceiver4PortType(i)
             End If
         Next
@@ -186,7 +186,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "05-05 05-05 1 Transceiver(5) -- 0x" & SFPbytes(5).ToString("X2") & " -- "
         Dim Transceiver5PortType() As String = {"[OC-3, short reach *2]", "[OC-3, single mode, inter. reach *2]", "[OC-3, single mode, long reach *2]", "[Unallocated]", "[OC-12, short reach *2]", "[OC-12, single mode, inter. reach *2]", "[OC-12, single mode, long reach *2]", "[Unallocated]"}
         For i As Byte = 0 To 7
-            If ((SFPbytes(5) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(5) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & Transceiver5PortType(i)
             End If
         Next
@@ -195,7 +195,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "06-06 06-06 1 Transceiver(6) -- 0x" & SFPbytes(6).ToString("X2") & " -- "
         Dim Transceiver6PortType() As String = {"[1000BASE-SX]", "[1000BASE-LX *3]", "[1000BASE-CX]", "[1000BASE-T]", "[100BASE-LX/LX10]", "[100BASE-FX]", "[BASE-BX10 *3]", "[BASE-PX *3]"}
         For i As Byte = 0 To 7
-            If ((SFPbytes(6) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(6) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & Transceiver6PortType(i)
             End If
         Next
@@ -204,7 +204,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "07-07 07-07 1 Transceiver(7) -- 0x" & SFPbytes(7).ToString("X2") & " -- "
         Dim Transceiver7PortType() As String = {"[Electrical inter-enclosure (EL)]", "[Longwave laser (LC) *6]", "[Shortwave laser, linear Rx (SA) *7]", "[medium distance (M)]", "[long distance (L)]", "[intermediate distance (I)]", "[short distance (S)]", "[very long distance (V)]"}
         For i As Byte = 0 To 7
-            If ((SFPbytes(7) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(7) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & Transceiver7PortType(i)
             End If
         Next
@@ -213,7 +213,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "08-08 08-08 1 Transceiver(8) -- 0x" & SFPbytes(8).ToString("X2") & " -- "
         Dim Transceiver8PortType() As String = {"[Unallocated]", "[Unallocated]", "[Passive Cable *8]", "[Active Cable *8]", "[Longwave laser (LL) *5]", "[Shortwave laser with OFC (SL) *4]", "[Shortwave laser w/o OFC (SN) *7]", "[Electrical intra-enclosure (EL)]"}
         For i As Byte = 0 To 7
-            If ((SFPbytes(8) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(8) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & Transceiver8PortType(i)
             End If
         Next
@@ -222,7 +222,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "09-09 09-09 1 Transceiver(9) -- 0x" & SFPbytes(9).ToString("X2") & " -- "
         Dim Transceiver9PortType() As String = {"[Single Mode (SM)]", "[Unallocated]", "[Multimode, 50um (M5, M5E)]", "[Multimode, 62.5um (M6)]", "[Video Coax (TV)]", "[Miniature Coax (MI)]", "[Twisted Pair (TP)]", "[Twin Axial Pair (TW)]"}
         For i As Byte = 0 To 7
-            If ((SFPbytes(9) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(9) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & Transceiver9PortType(i)
             End If
         Next
@@ -231,7 +231,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "10-10 0A-0A 1 Transceiver(10) -- 0x" & SFPbytes(10).ToString("X2") & " -- "
         Dim Transceiver10PortType() As String = {"[100 MBytes/sec]", "[Unallocated]", "[200 MBytes/sec]", "[3200 MBytes/sec]", "[400 MBytes/sec]", "[1600 MBytes/sec]", "[800 MBytes/sec]", "[1200 MBytes/sec]"}
         For i As Byte = 0 To 7
-            If ((SFPbytes(10) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(10) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & Transceiver10PortType(i)
             End If
         Next
@@ -263,7 +263,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & System.Environment.NewLine
 
         ' The byte counts in units of 100 MBd. For example, 0x67 = 103 gives 10300 MBd.
-        parsedstring = parsedstring & "12-12 0C-0C 1 BR, Nominal -- 0x" & SFPbytes(12).ToString("X2") & " -- " & (SFPbytes(12) * 100.ToString) & " MBd" & System.Environment.NewLine
+        parsedstring = parsedstring & "12-12 0C-0C 1 BR, Nominal -- 0x" & SFPbytes(12).ToString("X2") & " -- " & (SFPbytes(12) * 100) & " MBd" & System.Environment.NewLine
 
         parsedstring = parsedstring & "13-13 0D-0D 1 Rate Identifier -- 0x" & SFPbytes(13).ToString("X2") & " -- "
         Select Case SFPbytes(13)
@@ -310,15 +310,15 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "14-14 0E-0E 1 Length(SMF,km) -- 0x" & SFPbytes(14).ToString("X2") & " -- " & SFPbytes(14).ToString & " km of single mode fiber" & System.Environment.NewLine
 
         ' The value is in 100 m units. For example, 0x0A gives 1000 m.
-        parsedstring = parsedstring & "15-15 0F-0F 1 Length (SMF) -- 0x" & SFPbytes(15).ToString("X2") & " -- " & CStr(SFPbytes(15) * 100.ToString) & " m of single mode fiber" & System.Environment.NewLine
+        parsedstring = parsedstring & "15-15 0F-0F 1 Length (SMF) -- 0x" & SFPbytes(15).ToString("X2") & " -- " & (SFPbytes(15) * 100) & " m of single mode fiber" & System.Environment.NewLine
         ' The value is in 10 m units. For example, 0x08 gives 80 m. Bytes 17 to 19 use the same
         ' scale.
-        parsedstring = parsedstring & "16-16 10-10 1 Length (50um) -- 0x" & SFPbytes(16).ToString("X2") & " -- " & CStr(SFPbytes(16) * 10.ToString) & " m of 50um multimode OM2 fiber" & System.Environment.NewLine
-        parsedstring = parsedstring & "17-17 11-11 1 Length (62.5um) -- 0x" & SFPbytes(17).ToString("X2") & " -- " & CStr(SFPbytes(17) * 10.ToString) & " m of 62.5um multimode OM1 fiber" & System.Environment.NewLine
+        parsedstring = parsedstring & "16-16 10-10 1 Length (50um) -- 0x" & SFPbytes(16).ToString("X2") & " -- " & (SFPbytes(16) * 10) & " m of 50um multimode OM2 fiber" & System.Environment.NewLine
+        parsedstring = parsedstring & "17-17 11-11 1 Length (62.5um) -- 0x" & SFPbytes(17).ToString("X2") & " -- " & (SFPbytes(17) * 10) & " m of 62.5um multimode OM1 fiber" & System.Environment.NewLine
         ' One byte serves two media, so both readings are printed: 10 m units for OM4 and 1 m
         ' units for copper. For example, 0x05 prints 50 m and 5 m.
-        parsedstring = parsedstring & "18-18 12-12 1 Length (OM4 or copper cable) -- 0x" & SFPbytes(18).ToString("X2") & " -- " & "[" & CStr(SFPbytes(18) * 10.ToString) & " m of 50um multimode OM4]" & " [" & SFPbytes(18).ToString & " m of copper]" & System.Environment.NewLine
-        parsedstring = parsedstring & "19-19 13-13 1 Length (OM3) -- 0x" & SFPbytes(19).ToString("X2") & " -- " & CStr(SFPbytes(19) * 10.ToString) & " m of 50um multimode OM3" & System.Environment.NewLine
+        parsedstring = parsedstring & "18-18 12-12 1 Length (OM4 or copper cable) -- 0x" & SFPbytes(18).ToString("X2") & " -- " & "[" & (SFPbytes(18) * 10) & " m of 50um multimode OM4]" & " [" & SFPbytes(18).ToString & " m of copper]" & System.Environment.NewLine
+        parsedstring = parsedstring & "19-19 13-13 1 Length (OM3) -- 0x" & SFPbytes(19).ToString("X2") & " -- " & (SFPbytes(19) * 10) & " m of 50um multimode OM3" & System.Environment.NewLine
 
         ' The ASCII text is printed as read, with no trimming. Any padding or non-printable bytes
         ' stay in the line. The same applies to part number, revision, serial and date code.
@@ -407,7 +407,7 @@ Public Class ZipAndEmailProj
         ' bits. For example, bytes 65 = 0x00 and 64 = 0x1A give 0x001A, which prints entries 1,
         ' 3 and 4.
         For i As Byte = 0 To 15
-            If ((SFP_Options_short >> (i And 15)) And 1) <> 0 Then
+            If ((SFP_Options_short >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & SFP_Options(i)
             End If
         Next
@@ -427,7 +427,7 @@ Public Class ZipAndEmailProj
         Dim SFPDiagOpts() As String = {"[Unallocated]", "[Unallocated]", "[Address change required see section above, ""addressing modes""]", "[Received power measurement type" & System.Environment.NewLine & "0 = OMA, 1 = average power]", "[Externally calibrated]", "[Internally calibrated]", "[Digital diagnostic monitoring implemented (described in this document). Must be '1' for compliance" & System.Environment.NewLine & "with this document.]", "[Reserved for legacy diagnostic implementations. Must be '0' for compliance with this document.]"}
         ' Bits 0 and 1 are skipped, so only entries 2 to 7 can be printed.
         For i As Byte = 2 To 7
-            If ((SFPbytes(92) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(92) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & SFPDiagOpts(i)
             End If
         Next
@@ -436,7 +436,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "93-93 5D-5D 1 Enhanced Options -- 0x" & SFPbytes(93).ToString("X2") & " -- "
         Dim SFPEnhancedOpts() As String = {"[Unallocated]", "[Optional soft Rate Select control implemented per SFF-8431]", "[Optional Application Select control implemented per SFF-8079]", "[Optional soft RATE_SELECT control and monitoring implemented]", "[Optional soft RX_LOS monitoring implemented]", "[Optional soft TX_FAULT monitoring implemented]", "[Optional soft TX_DISABLE control and monitoring implemented]", "[Optional Alarm/warning flags implemented for all monitored quantities (see Table 9-12)]"}
         For i As Byte = 0 To 7
-            If ((SFPbytes(93) >> (i And 7)) And 1) <> 0 Then
+            If ((SFPbytes(93) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & SFPEnhancedOpts(i)
             End If
         Next
@@ -519,17 +519,17 @@ Public Class ZipAndEmailProj
 
         ' Byte 1 appears only in the raw hex. Only the three low bits of byte 2 are decoded.
         parsedstring = parsedstring & "01-02 01-02 2 Status -- 0x" & QSFPbytes(2).ToString("X2") & QSFPbytes(1).ToString("X2") & " -- "
-        If (QSFPbytes(2) And CInt(1)) = 1 Then
+        If (QSFPbytes(2) And 1) = 1 Then
             parsedstring = parsedstring & " [Data_Not_Ready = HIGH]"
         Else
             parsedstring = parsedstring & " [Data_Not_Ready = LOW]"
         End If
-        If (QSFPbytes(2) And CInt(2)) = 2 Then
+        If (QSFPbytes(2) And 2) = 2 Then
             parsedstring = parsedstring & " [IntL = HIGH]"
         Else
             parsedstring = parsedstring & " [IntL = LOW]"
         End If
-        If (QSFPbytes(2) And CInt(4)) = 4 Then
+        If (QSFPbytes(2) And 4) = 4 Then
             parsedstring = parsedstring & " [Flat_mem = page 0 only]"
         Else
             parsedstring = parsedstring & " [Flat_mem = paging]"
@@ -539,7 +539,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "03-03 03-03 1 Interrupt Flags(3) -- 0x" & QSFPbytes(3).ToString("X2") & " -- "
         Dim QSFPInterrupt3() As String = {"[L-Rx1 LOS]", "[L-Rx2 LOS]", "[L-Rx3 LOS]", "[L-Rx4 LOS]", "[L-Tx1 LOS]", "[L-Tx2 LOS]", "[L-Tx3 LOS]", "[L-Tx4 LOS]"}
         For i As Byte = 0 To 7
-            If ((QSFPbytes(3) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(3) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPInterrupt3(i)
             End If
         Next
@@ -548,7 +548,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "04-04 04-04 1 Interrupt Flags(4) -- 0x" & QSFPbytes(4).ToString("X2") & " -- "
         Dim QSFPInterrupt4() As String = {"[L-Tx1 Fault]", "[L-Tx2 Fault]", "[L-Tx3 Fault]", "[L-Tx4 Fault]"}
         For i As Byte = 0 To 3
-            If ((QSFPbytes(4) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(4) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPInterrupt4(i)
             End If
         Next
@@ -561,7 +561,7 @@ Public Class ZipAndEmailProj
         Dim QSFPInterrupt6() As String = {"[Initialization complete flag]", "[Reserved]", "[Reserved]", "[Reserved]", "[L-Temp Low Warning]", "[L-Temp High Warning]", "[L-Temp Low Alarm]", "[L-Temp High Alarm]"}
         For i As Byte = 0 To 7
             ' Bits 1 to 3 are reserved and never printed.
-            If (i = 0 Or i > 3) And ((QSFPbytes(6) >> (i And 7)) And 1) <> 0 Then
+            If (i = 0 Or i > 3) And ((QSFPbytes(6) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPInterrupt6(i)
             End If
         Next
@@ -571,7 +571,7 @@ Public Class ZipAndEmailProj
         Dim QSFPInterrupt7() As String = {"[Reserved]", "[Reserved]", "[Reserved]", "[Reserved]", "[L-Vcc Low Warning]", "[L-Vcc High Warning]", "[L-Vcc Low Alarm]", "[L-Vcc High Alarm]"}
         For i As Byte = 0 To 7
             ' Only bits 4 to 7 are decoded. The lower four are reserved.
-            If i > 3 And ((QSFPbytes(7) >> (i And 7)) And 1) <> 0 Then
+            If i > 3 And ((QSFPbytes(7) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPInterrupt7(i)
             End If
         Next
@@ -585,7 +585,7 @@ Public Class ZipAndEmailProj
         ' 4-7 are Rx1 and bits 0-3 are Rx2.
         Dim QSFPInterrupt9() As String = {"[L-Rx2 Power Low]", "[L-Rx2 Power High Warning]", "[L-Rx2 Power Low Alarm]", "[L-Rx2 Power High Alarm]", "[L-Rx1 Power Low Warning]", "[L-Rx1 Power High Warning]", "[L-Rx1 Power Low Alarm]", "[L-Rx1 Power High Alarm]"}
         For i As Byte = 0 To 7
-            If ((QSFPbytes(9) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(9) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPInterrupt9(i)
             End If
         Next
@@ -595,7 +595,7 @@ Public Class ZipAndEmailProj
         ' Bits 4-7 are Rx3 and bits 0-3 are Rx4.
         Dim QSFPInterrupt10() As String = {"[L-Rx4 Power low warning]", "[L-Rx4 Power high Warning]", "[L-Rx4 Power low Alarm]", "[L-Rx4 Power High Alarm]", "[L-Rx3 Power Low Warning]", "[L-Rx3 Power High Warning]", "[L-Rx3 Power Low Alarm]", "[L-Rx3 Power High Alarm]"}
         For i As Byte = 0 To 7
-            If ((QSFPbytes(10) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(10) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPInterrupt10(i)
             End If
         Next
@@ -605,7 +605,7 @@ Public Class ZipAndEmailProj
         ' Bits 4-7 are Tx1 bias and bits 0-3 are Tx2 bias.
         Dim QSFPInterrupt11() As String = {"[L-Tx2 Bias Low Warning]", "[L-Tx2 Bias High Warning]", "[L-Tx2 Bias Low Alarm]", "[L-Tx2 Bias High Alarm]", "[L-Tx1 Bias Low Warning]", "[L-Tx1 Bias high Warning]", "[L-Tx1 Bias Low Alarm]", "[L-Tx1 Bias High Alarm]"}
         For i As Byte = 0 To 7
-            If ((QSFPbytes(11) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(11) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPInterrupt11(i)
             End If
         Next
@@ -615,7 +615,7 @@ Public Class ZipAndEmailProj
         ' Bits 4-7 are Tx3 bias and bits 0-3 are Tx4 bias.
         Dim QSFPInterrupt12() As String = {"[L-Tx4 Bias Low Warning]", "[L-Tx4 Bias High Warning]", "[L-Tx4 Bias Low Alarm]", "[L-Tx4 Bias High Alarm]", "[L-Tx3 Bias Low Warning]", "[L-Tx3 Bias High Warning]", "[L-Tx3 Bias Low Alarm]", "[L-Tx3 Bias High Alarm]"}
         For i As Byte = 0 To 7
-            If ((QSFPbytes(12) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(12) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPInterrupt12(i)
             End If
         Next
@@ -712,7 +712,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "86-86 56-56 1 Control(86) -- 0x" & QSFPbytes(86).ToString("X2") & " -- "
         Dim QSFPControl86() As String = {"[Tx1 Disable]", "[Tx2 Disable]", "[Tx3 Disable]", "[Tx4 Disable]"}
         For i As Byte = 0 To 3
-            If ((QSFPbytes(86) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(86) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPControl86(i)
             End If
         Next
@@ -722,15 +722,14 @@ Public Class ZipAndEmailProj
         Dim QSFPControl87() As String = {"[Rx1_Rate_select MSB/LSB = ", "[Rx2_Rate_select MSB/LSB = ", "[Rx3_Rate_select MSB/LSB = ", "[Rx4_Rate_select MSB/LSB = "}
         For i As Byte = 0 To 3
             parsedstring = parsedstring & " " & QSFPControl87(i)
-            ' For channel i+1, bit 2i+1 is the MSB and bit 2i the LSB. The shift binds before both
-            ' And masks, so the expression isolates that single bit. For example, 0x0B gives Rx1
+            ' For channel i+1, bit 2i+1 is the MSB and bit 2i the LSB. For example, 0x0B gives Rx1
             ' 1/1, Rx2 1/0, and Rx3 and Rx4 0/0.
-            If ((QSFPbytes(87) >> ((i * 2) + 1) And 7) And 1) <> 0 Then
+            If ((QSFPbytes(87) >> ((i * 2) + 1)) And 1) <> 0 Then
                 parsedstring = parsedstring & "1/"
             Else
                 parsedstring = parsedstring & "0/"
             End If
-            If ((QSFPbytes(87) >> ((i * 2)) And 7) And 1) <> 0 Then
+            If ((QSFPbytes(87) >> (i * 2)) And 1) <> 0 Then
                 parsedstring = parsedstring & "1]"
             Else
                 parsedstring = parsedstring & "0]"
@@ -744,12 +743,12 @@ Public Class ZipAndEmailProj
             parsedstring = parsedstring & " " & QSFPControl88(i)
             ' This uses the same bit layout as byte 87. For example, 0x0B gives Tx1 1/1, Tx2 1/0,
             ' and Tx3 and Tx4 0/0.
-            If ((QSFPbytes(88) >> ((i * 2) + 1) And 7) And 1) <> 0 Then
+            If ((QSFPbytes(88) >> ((i * 2) + 1)) And 1) <> 0 Then
                 parsedstring = parsedstring & "1/"
             Else
                 parsedstring = parsedstring & "0/"
             End If
-            If ((QSFPbytes(88) >> ((i * 2)) And 7) And 1) <> 0 Then
+            If ((QSFPbytes(88) >> (i * 2)) And 1) <> 0 Then
                 parsedstring = parsedstring & "1]"
             Else
                 parsedstring = parsedstring & "0]"
@@ -772,7 +771,7 @@ Public Class ZipAndEmailProj
         Dim QSFPControl93() As String = {"[Power override]", "[Power set]"}
         ' Only bits 0 and 1 of byte 93 are decoded.
         For i As Byte = 0 To 1
-            If ((QSFPbytes(93) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(93) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPControl93(i)
             End If
         Next
@@ -799,7 +798,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "100-100 64-64 1 Module and Channel Masks(100) -- 0x" & QSFPbytes(100).ToString("X2") & " -- "
         Dim QSFPMasks100() As String = {"[M-Rx1 LOS]", "[M-Rx2 LOS]", "[M-Rx3 LOS]", "[M-Rx4 LOS]", "[M-Tx1 LOS]", "[M-Tx2 LOS]", "[M-Tx3 LOS]", "[M-Tx4 LOS]"}
         For i As Byte = 0 To 7
-            If ((QSFPbytes(100) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(100) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPMasks100(i)
             End If
         Next
@@ -808,7 +807,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "101-101 65-65 1 Module and Channel Masks(101) -- 0x" & QSFPbytes(101).ToString("X2") & " -- "
         Dim QSFPMasks101() As String = {"[M-Tx1 Fault]", "[M-Tx2 Fault]", "[M-Tx3 Fault]", "[M-Tx4 Fault]"}
         For i As Byte = 0 To 3
-            If ((QSFPbytes(101) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(101) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPMasks101(i)
             End If
         Next
@@ -821,7 +820,7 @@ Public Class ZipAndEmailProj
         Dim QSFPMasks103() As String = {"[M-Initialization complete flag]", "[Reserved]", "[Reserved]", "[Reserved]", "[M-Temp Low Warning]", "[M- Temp High Warning]", "[M-Temp Low Alarm]", "[M-Temp High Alarm]"}
         For i As Byte = 0 To 7
             ' This uses the same reserved-bit rule as byte 6: bit 0 and bits 4 to 7 only.
-            If (i = 0 Or i > 3) And ((QSFPbytes(103) >> (i And 7)) And 1) <> 0 Then
+            If (i = 0 Or i > 3) And ((QSFPbytes(103) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPMasks103(i)
             End If
         Next
@@ -830,7 +829,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "104-104 68-68 1 Module and Channel Masks(104) -- 0x" & QSFPbytes(104).ToString("X2") & " -- "
         Dim QSFPMasks104() As String = {"[Reserved]", "[Reserved]", "[Reserved]", "[Reserved]", "[M-Vcc Low Warning]", "[M-Vcc High Warning]", "[M-Vcc Low alarm]", "[M-Vcc High alarm]"}
         For i As Byte = 0 To 7
-            If i > 3 And ((QSFPbytes(104) >> (i And 7)) And 1) <> 0 Then
+            If i > 3 And ((QSFPbytes(104) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPMasks104(i)
             End If
         Next
@@ -968,7 +967,7 @@ Public Class ZipAndEmailProj
         Dim QSFP10G40GCompliance131() As String = {"[40G Active Cable (XLPPI)]", "[40GBASE-LR4]", "[40GBASE-SR4]", "[40GBASE-CR4]", "[10GBASE-SR]", "[10GBASE-LR]", "[10GBASE-LRM]"}
         ' Bits 0 to 6 only; bit 7 has no entry.
         For i As Byte = 0 To 6
-            If ((QSFPbytes(131) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(131) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFP10G40GCompliance131(i)
             End If
         Next
@@ -977,7 +976,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "132-132 84-84 1 SONET Compliance codes -- 0x" & QSFPbytes(132).ToString("X2") & " -- "
         Dim QSFPSonetCompliance132() As String = {"[OC 48 short reach]", "[OC 48, intermediate reach]", "[OC 48, long reach]", "[40G OTN (OTU3B/OTU3C)]"}
         For i As Byte = 0 To 3
-            If ((QSFPbytes(132) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(132) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPSonetCompliance132(i)
             End If
         Next
@@ -987,7 +986,7 @@ Public Class ZipAndEmailProj
         Dim QSFPSasSataCompliance133() As String = {"[Reserved]", "[Reserved]", "[Reserved]", "[Reserved)]", "[SAS 3.0G]", "[SAS 6.0G]"}
         For i As Byte = 0 To 5
             ' Only bits 4 and 5 are printed. The reserved entries 0 to 3 are skipped.
-            If i > 3 And ((QSFPbytes(133) >> (i And 7)) And 1) <> 0 Then
+            If i > 3 And ((QSFPbytes(133) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPSasSataCompliance133(i)
             End If
         Next
@@ -996,7 +995,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "134-134 86-86 1 Gigabit Ethernet Compliant codes -- 0x" & QSFPbytes(134).ToString("X2") & " -- "
         Dim QSFPGigECompliance134() As String = {"[1000BASE-SX]", "[1000BASE-LX]", "[1000BASE-CX]", "[1000BASE-T]"}
         For i As Byte = 0 To 3
-            If ((QSFPbytes(134) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(134) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPGigECompliance134(i)
             End If
         Next
@@ -1007,7 +1006,7 @@ Public Class ZipAndEmailProj
         Dim QSFPFiberChanLenLSB135() As String = {"[Electrical inter-enclosure (EL)]", "[Longwave laser (LC)]", "[Reserved]", "[Medium (M)]", "[Long distance (L)]", "[Intermediate distance (I)]", "[Short distance (S)]", "[Very long distance (V)]"}
         For i As Byte = 0 To 7
             ' Bit 2 is reserved in byte 135 and is skipped.
-            If i <> 2 And ((QSFPbytes(135) >> (i And 7)) And 1) <> 0 Then
+            If i <> 2 And ((QSFPbytes(135) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPFiberChanLenLSB135(i)
             End If
         Next
@@ -1015,7 +1014,7 @@ Public Class ZipAndEmailProj
         ' Byte 136 is appended to the same line as byte 135, using bits 4 to 7 only.
         Dim QSFPFiberChanLenMSB136() As String = {"[Reserved]", "[Reserved]", "[Reserved]", "[Reserved]", "[Longwave Laser (LL)]", "[Shortwave laser w OFC (SL)]", "[Shortwave laser w/o OFC (SN)]", "[Electrical intra-enclosure]"}
         For i As Byte = 0 To 7
-            If i > 3 And ((QSFPbytes(136) >> (i And 7)) And 1) <> 0 Then
+            If i > 3 And ((QSFPbytes(136) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPFiberChanLenMSB136(i)
             End If
         Next
@@ -1025,7 +1024,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "137-137 89-89 1 Fibre Channel transmission media -- 0x" & QSFPbytes(137).ToString("X2") & " -- "
         Dim QSFPFiberChanTran137() As String = {"[Single Mode (SM)]", "[Multi-mode 50um (OM3)]", "[Multi-mode 50m (M5)]", "[Multi-mode 62.5m (M6)]", "[Video Coax (TV)]", "[Miniature Coax (MI)]", "[Shielded Twisted Pair (TP)]", "[Twin Axial Pair (TW)]"}
         For i As Byte = 0 To 7
-            If ((QSFPbytes(137) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(137) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPFiberChanTran137(i)
             End If
         Next
@@ -1036,7 +1035,7 @@ Public Class ZipAndEmailProj
         Dim QSFPFiberChanSpeed138() As String = {"[100 Mbytes/Sec]", "[Reserved]", "[200 Mbytes/Sec]", "[Reserved]", "[400 Mbytes/Sec]", "[1600 Mbytes/Sec]", "[800 Mbytes/Sec]", "[1200 Mbytes/Sec]"}
         For i As Byte = 0 To 7
             ' Bits 1 and 3 are reserved and skipped.
-            If i <> 1 And i <> 3 And ((QSFPbytes(138) >> (i And 7)) And 1) <> 0 Then
+            If i <> 1 And i <> 3 And ((QSFPbytes(138) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPFiberChanSpeed138(i)
             End If
         Next
@@ -1064,7 +1063,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & System.Environment.NewLine
 
         ' The value is in 100 Mb/s units. For example, 0x67 gives 10300.
-        parsedstring = parsedstring & "140-140 8C-8C 1 BR, nominal -- 0x" & QSFPbytes(140).ToString("X2") & " -- " & (QSFPbytes(140) * 100.ToString) & " Megabits per second"
+        parsedstring = parsedstring & "140-140 8C-8C 1 BR, nominal -- 0x" & QSFPbytes(140).ToString("X2") & " -- " & (QSFPbytes(140) * 100) & " Megabits per second"
         parsedstring = parsedstring & System.Environment.NewLine
 
         parsedstring = parsedstring & "141-141 8D-8D 1 Extended RateSelect Compliance -- 0x" & QSFPbytes(141).ToString("X2") & " -- "
@@ -1079,7 +1078,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "142-142 8E-8E 1 Length (Standard SM Fiber) -- 0x" & QSFPbytes(142).ToString("X2") & " -- " & QSFPbytes(142).ToString & " kilometers"
         parsedstring = parsedstring & System.Environment.NewLine
         ' OM3 length is in 2 m units. For example, 0x32 = 50 gives 100 meters.
-        parsedstring = parsedstring & "143-143 8F-8F 1 Length (OM3) -- 0x" & QSFPbytes(143).ToString("X2") & " -- " & (QSFPbytes(143) * 2.ToString) & " meters"
+        parsedstring = parsedstring & "143-143 8F-8F 1 Length (OM3) -- 0x" & QSFPbytes(143).ToString("X2") & " -- " & (QSFPbytes(143) * 2) & " meters"
         parsedstring = parsedstring & System.Environment.NewLine
         ' OM2 and OM1 lengths are whole meters.
         parsedstring = parsedstring & "144-144 90-90 1 Length (OM2) -- 0x" & QSFPbytes(144).ToString("X2") & " -- " & QSFPbytes(144).ToString & " meters"
@@ -1164,7 +1163,7 @@ Public Class ZipAndEmailProj
         ' Only bits 0 to 2 of byte 164 are decoded.
         Dim QSFPExtmodule164() As String = {"[SDR]", "[DDR]", "[QDR]"}
         For i As Byte = 0 To 2
-            If ((QSFPbytes(164) >> (i And 7)) And 1) <> 0 Then
+            If ((QSFPbytes(164) >> i) And 1) <> 0 Then
                 parsedstring = parsedstring & " " & QSFPExtmodule164(i)
             End If
         Next
@@ -1192,7 +1191,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & System.Environment.NewLine
 
         parsedstring = parsedstring & "193-193 C1-C1 1 Options(193) -- 0x" & QSFPbytes(193).ToString("X2") & " -- "
-        If (QSFPbytes(193) And CInt(1)) = 1 Then
+        If (QSFPbytes(193) And 1) = 1 Then
             parsedstring = parsedstring & " [RX output amplitude programming implemented]"
         Else
             parsedstring = parsedstring & " [RX output amplitude programming not implemented]"
@@ -1200,7 +1199,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & System.Environment.NewLine
 
         parsedstring = parsedstring & "194-194 C2-C2 1 Options(194) -- 0x" & QSFPbytes(194).ToString("X2") & " -- "
-        If (QSFPbytes(194) And CInt(1)) = 1 Then
+        If (QSFPbytes(194) And 1) = 1 Then
             parsedstring = parsedstring & " [Tx Squelch implemented]"
         Else
             parsedstring = parsedstring & " [Tx Squelch not implemented]"
@@ -1442,7 +1441,7 @@ Public Class ZipAndEmailProj
             Case Else
                 parsedstring = parsedstring & " [ModuleState: Reserved]"
         End Select
-        If (QSFPDDbytes(3) And CInt(1)) = 1 Then
+        If (QSFPDDbytes(3) And 1) = 1 Then
             parsedstring = parsedstring & " [InterruptDeasserted: Interrupt not asserted (default)]"
         Else
             parsedstring = parsedstring & " [InterruptDeasserted: Interrupt asserted]"
@@ -1453,7 +1452,7 @@ Public Class ZipAndEmailProj
         Dim IntsBank0 As String() = {"[FlagsSummaryBank0Page11h]", "[FlagsSummaryBank0Page12h]", "[FlagsSummaryBank0Page14h]", "[FlagsSummaryBank0Page2Ch]"}
         For i As Byte = 0 To 3
             ' Each of bytes 4 to 7 uses only bits 0-3, one bit per flagged page.
-            If ((QSFPDDbytes(4) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(4) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & IntsBank0(i)
             End If
         Next
@@ -1462,7 +1461,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "05-05 05-05 1 Flags Summary Bank1(5) -- 0x" & QSFPDDbytes(5).ToString("X2") & " -- "
         Dim IntsBank1 As String() = {"[FlagsSummaryBank1Page11h]", "[FlagsSummaryBank1Page12h]", "[FlagsSummaryBank1Page14h]", "[FlagsSummaryBank1Page2Ch]"}
         For i As Byte = 0 To 3
-            If ((QSFPDDbytes(5) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(5) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & IntsBank1(i)
             End If
         Next
@@ -1471,7 +1470,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "06-06 06-06 1 Flags Summary Bank2(6) -- 0x" & QSFPDDbytes(6).ToString("X2") & " -- "
         Dim IntsBank2 As String() = {"[FlagsSummaryBank2Page11h]", "[FlagsSummaryBank2Page12h]", "[FlagsSummaryBank2Page14h]", "[FlagsSummaryBank2Page2Ch]"}
         For i As Byte = 0 To 3
-            If ((QSFPDDbytes(6) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(6) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & IntsBank2(i)
             End If
         Next
@@ -1480,7 +1479,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "07-07 07-07 1 Flags Summary Bank3(7) -- 0x" & QSFPDDbytes(7).ToString("X2") & " -- "
         Dim IntsBank3 As String() = {"[FlagsSummaryBank3Page11h]", "[FlagsSummaryBank3Page12h]", "[FlagsSummaryBank3Page14h]", "[FlagsSummaryBank3Page2Ch]"}
         For i As Byte = 0 To 3
-            If ((QSFPDDbytes(7) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(7) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & IntsBank3(i)
             End If
         Next
@@ -1488,7 +1487,7 @@ Public Class ZipAndEmailProj
 
         parsedstring = parsedstring & "08-08 08-08 1 Module-Level Flags(8) -- 0x" & QSFPDDbytes(8).ToString("X2") & " -- "
         ' Bits 0, 1, 2, 6 and 7 are decoded. Bits 3 to 5 are not.
-        If (QSFPDDbytes(8) And CInt(1)) = 1 Then
+        If (QSFPDDbytes(8) And 1) = 1 Then
             parsedstring = parsedstring & " [ModuleStateChangedFlag]"
         End If
         If ((QSFPDDbytes(8) >> 1) And 1) = 1 Then
@@ -1509,7 +1508,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "09-09 09-09 1 Module-Level Flags(9) -- 0x" & QSFPDDbytes(9).ToString("X2") & " -- "
         Dim ModuleAlarmFlags9 As String() = {"[TempMonHighAlarmFlag]", "[TempMonLowAlarmFlag]", "[TempMonHighWarningFlag]", "[TempMonLowWarningFlag]", "[VccMonHighAlarmFlag]", "[VccMonLowAlarmFlag]", "[VccMonHighWarningFlag]", "[VccMonLowWarningFlag]"}
         For i As Byte = 0 To 7
-            If ((QSFPDDbytes(9) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(9) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & ModuleAlarmFlags9(i)
             End If
         Next
@@ -1519,7 +1518,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "10-10 0A-0A 1 Module-Level Flags(10) -- 0x" & QSFPDDbytes(10).ToString("X2") & " -- "
         Dim ModuleAlarmFlags10 As String() = {"[Aux1MonHighAlarmFlag]", "[Aux1MonLowAlarmFlag]", "[Aux1MonHighWarningFlag]", "[Aux1MonLowWarningFlag]", "[Aux2MonHighAlarmFlag]", "[Aux2MonLowAlarmFlag]", "[Aux2MonHighWarningFlag]", "[Aux2MonLowWarningFlag]"}
         For i As Byte = 0 To 7
-            If ((QSFPDDbytes(10) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(10) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & ModuleAlarmFlags10(i)
             End If
         Next
@@ -1529,7 +1528,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "11-11 0B-0B 1 Module-Level Flags(11) -- 0x" & QSFPDDbytes(11).ToString("X2") & " -- "
         Dim ModuleAlarmFlags11 As String() = {"[Aux3MonHighAlarmFlag]", "[Aux3MonLowAlarmFlag]", "[Aux3MonHighWarningFlag]", "[Aux3MonLowWarningFlag]", "[CustomMonHighAlarmFlag]", "[CustomMonLowAlarmFlag]", "[CustomMonHighWarningFlag]", "[CustomMonLowWarningFlag]"}
         For i As Byte = 0 To 7
-            If ((QSFPDDbytes(11) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(11) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & ModuleAlarmFlags11(i)
             End If
         Next
@@ -1618,7 +1617,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & System.Environment.NewLine
 
         parsedstring = parsedstring & "31-31 1F-1F 1 Module-Level Masks(31) -- 0x" & QSFPDDbytes(31).ToString("X2") & " -- "
-        If (QSFPDDbytes(31) And CInt(1)) = 1 Then
+        If (QSFPDDbytes(31) And 1) = 1 Then
             parsedstring = parsedstring & " [ModuleStateChangedMask]"
         End If
         If ((QSFPDDbytes(31) >> 1) And 1) = 1 Then
@@ -1638,7 +1637,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "32-32 20-20 1 Module-Level Masks(32) -- 0x" & QSFPDDbytes(32).ToString("X2") & " -- "
         Dim ModuleAlarmMasks32 As String() = {"[TempMonHighAlarmMask]", "[TempMonLowAlarmMask]", "[TempMonHighWarningMask]", "[TempMonLowWarningMask]", "[VccMonHighAlarmMask]", "[VccMonLowAlarmMask]", "[VccMonHighWarningMask]", "[VccMonLowWarningMask]"}
         For i As Byte = 0 To 7
-            If ((QSFPDDbytes(32) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(32) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & ModuleAlarmMasks32(i)
             End If
         Next
@@ -1647,7 +1646,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "33-33 21-21 1 Module-Level Masks(33) -- 0x" & QSFPDDbytes(33).ToString("X2") & " -- "
         Dim ModuleAlarmMasks33 As String() = {"[Aux1MonHighAlarmMask]", "[Aux1MonLowAlarmMask]", "[Aux1MonHighWarningMask]", "[Aux1MonLowWarningMask]", "[Aux2MonHighAlarmMask]", "[Aux2MonLowAlarmMask]", "[Aux2MonHighWarningMask]", "[Aux2MonLowWarningMask]"}
         For i As Byte = 0 To 7
-            If ((QSFPDDbytes(33) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(33) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & ModuleAlarmMasks33(i)
             End If
         Next
@@ -1656,7 +1655,7 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & "34-34 22-22 1 Module-Level Masks(34) -- 0x" & QSFPDDbytes(34).ToString("X2") & " -- "
         Dim ModuleAlarmMasks34 As String() = {"[Aux3MonHighAlarmMask]", "[Aux3MonLowAlarmMask]", "[Aux3MonHighWarningMask]", "[Aux3MonLowWarningMask]", "[CustomMonHighAlarmMask]", "[CustomMonLowAlarmMask]", "[CustomMonHighWarningMask]", "[CustomMonLowWarningMask]"}
         For i As Byte = 0 To 7
-            If ((QSFPDDbytes(34) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(34) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & ModuleAlarmMasks34(i)
             End If
         Next
@@ -2035,7 +2034,7 @@ Public Class ZipAndEmailProj
         Dim MediaLaneone210() As String = {"[MediaLaneUnsupportedLane1]", "[MediaLaneUnsupportedLane2]", "[MediaLaneUnsupportedLane3]", "[MediaLaneUnsupportedLane4]", "[MediaLaneUnsupportedLane5]", "[MediaLaneUnsupportedLane6]", "[MediaLaneUnsupportedLane7]", "[MediaLaneUnsupportedLane8]"}
         ' Bit i marks lane i+1 as unsupported. For example, 0xF0 flags lanes 5 to 8.
         For i As Byte = 0 To 7
-            If ((QSFPDDbytes(210) >> (i And 7)) And 1) = 1 Then
+            If ((QSFPDDbytes(210) >> i) And 1) = 1 Then
                 parsedstring = parsedstring & " " & MediaLaneone210(i)
             End If
         Next
