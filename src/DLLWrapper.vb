@@ -240,7 +240,7 @@ Public Class DLLWrapper
         End If
 
         'add code to handle short read
-        If (DevID = 0 Or DevID = 1) And ReadWrite = GlobalVars.V2READ Then 'read command for either SFP or QSPF
+        If (DevID = GlobalVars.V2SFPID Or DevID = GlobalVars.V2QSFPID) And ReadWrite = GlobalVars.V2READ Then 'read command for either SFP or QSFP
             ' Reads are split into at most two chunks of 128 or less. 0 means a full 256-byte page
             ' (128 + 128). 200 means 128 + 72. 100 means 100 + 0, a single request.
             If BytesToRead = 0 Then
@@ -367,8 +367,8 @@ Public Class DLLWrapper
 
             End While
 
-        ElseIf (DevID = 0 Or DevID = 1) And ReadWrite = GlobalVars.V2WRITE Then 'write command
-            ' Single-byte write. DevID 0 picks &HA0 or &HA2; DevID 1 always goes to &HA0.
+        ElseIf (DevID = GlobalVars.V2SFPID Or DevID = GlobalVars.V2QSFPID) And ReadWrite = GlobalVars.V2WRITE Then 'write command
+            ' Single-byte write. V2SFPID picks &HA0 or &HA2; V2QSFPID always goes to &HA0.
             Array.Clear(sendbuffer, 0, sendbuffer.Length)
 
             sendbuffer(0) = &H0
@@ -376,7 +376,7 @@ Public Class DLLWrapper
             sendbuffer(2) = &H1
 
             'For DEV1 only able to communicate with I2C Dev A0
-            If DevID = 0 Then
+            If DevID = GlobalVars.V2SFPID Then
                 If SFPDevAddress = GlobalVars.V2SFPMEMORYPAGEA0 Then
                     sendbuffer(3) = &HA0
                 Else
@@ -412,7 +412,6 @@ Public Class DLLWrapper
 
             ' This extra 170 ms is only reached when the reply is not an 8-byte &HF0 packet.
             System.Threading.Thread.Sleep(170)
-        Else
         End If
 
         ' Any other DevID/ReadWrite combination sends nothing and returns zeros.
@@ -490,9 +489,8 @@ Public Class DLLWrapper
     ''' <param name="QSFPPasswordBytes">must be an array of 4 bytes each containing a correct hex value of the password</param>
     ''' <remarks></remarks>
     Public Shared Sub Wrapper_SetQSFPPassword(QSFPPasswordStartAddress As Byte, QSFPPasswordBytes As Byte())
-        ' SFPDevAddress 0 equals V2SFPMEMORYPAGEA0, so the 4 password bytes go to &HA0 starting at
-        ' QSFPPasswordStartAddress.
-        Wrapper_AccessDeviceBulkWrite(GlobalVars.V2QSFPID, 0, QSFPPasswordStartAddress, QSFPPasswordBytes, 4)
+        ' The 4 password bytes go to &HA0 starting at QSFPPasswordStartAddress.
+        Wrapper_AccessDeviceBulkWrite(GlobalVars.V2QSFPID, GlobalVars.V2SFPMEMORYPAGEA0, QSFPPasswordStartAddress, QSFPPasswordBytes, 4)
     End Sub
 
 End Class

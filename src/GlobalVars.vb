@@ -10,7 +10,7 @@ Public Class GlobalVars
 
 #Region "Optics Dimensions"
     ''' <summary>
-    ''' These values match the DevID tests in Wrapper_AccessDevice (0 and 1).
+    ''' The DevID values that Wrapper_AccessDevice accepts.
     ''' </summary>
     Public Shared Property V2QSFPID As Byte = 1
     Public Shared Property V2SFPID As Byte = 0

@@ -2241,7 +2241,7 @@ Public Class ZipAndEmailProj
                 byte_array(indexer) = &H87
             Next
             'Read lower page from device
-            byte_array = Wrapper_AccessDevice(0, 0, 0, 0, 0, 0, 0)
+            byte_array = Wrapper_AccessDevice(V2SFPID, V2READ, V2SFPMEMORYPAGEA0, 0, 0, 0, 0)
             ' A status byte of exactly 1 means the read succeeded. Any other value stops the whole
             ' send here. Page files already written by earlier steps stay in the temp folder until
             ' a later run overwrites or deletes them.
@@ -2255,7 +2255,7 @@ Public Class ZipAndEmailProj
             ' The parser reads only offsets 0 to 127, so the status byte at 256 does not affect
             ' the report.
             SFPParseStr = ParseSFP(byte_array)
-            For indexer = 0 To (256 - 1) Step 1
+            For indexer = 0 To 255
                 byte_array_128(indexer) = byte_array(indexer)
             Next
             ' WriteAllBytes replaces any file left by an earlier run under the same name.
@@ -2282,7 +2282,7 @@ Public Class ZipAndEmailProj
             Next
             ' This read differs from the first only in its third argument, and its result is saved
             ' as SFP_A2.bin.
-            byte_array = Wrapper_AccessDevice(0, 0, 1, 0, 0, 0, 0)
+            byte_array = Wrapper_AccessDevice(V2SFPID, V2READ, V2SFPMEMORYPAGEA2, 0, 0, 0, 0)
             If (byte_array(256) <> 1) Then
                 Label_StatusVal.Text = "READING DEVICE FAILED..."
                 Label_StatusVal.Refresh()
@@ -2290,7 +2290,7 @@ Public Class ZipAndEmailProj
                 Button_Send.Enabled = True
                 Return
             End If
-            For indexer = 0 To (256 - 1) Step 1
+            For indexer = 0 To 255
                 byte_array_128(indexer) = byte_array(indexer)
             Next
             IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "SFP_A2.bin"), byte_array_128)
@@ -2325,7 +2325,7 @@ Public Class ZipAndEmailProj
             ' read is the only thing that decides which page lands in which file.
             Wrapper_SetQSFPPageNumber(0)
             'Read lower page from device
-            byte_array = Wrapper_AccessDevice(V2QSFPID, 0, 0, 0, 0, 0, 0)
+            byte_array = Wrapper_AccessDevice(V2QSFPID, V2READ, 0, 0, 0, 0, 0)
             If (byte_array(256) <> &H1) Then
                 Label_StatusVal.Text = "READING DEVICE FAILED..."
                 Label_StatusVal.Refresh()
@@ -2344,7 +2344,7 @@ Public Class ZipAndEmailProj
                 Return
             End If
             QSFPParseStr = ParseQSFP(byte_array)
-            For indexer = 0 To (256 - 1) Step 1
+            For indexer = 0 To 255
                 byte_array_128(indexer) = byte_array(indexer)
             Next
             IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFP_P0.bin"), byte_array_128)
@@ -2376,7 +2376,7 @@ Public Class ZipAndEmailProj
             Next
             ' Page 2 is selected and saved as QSFP_P2.bin alongside page 0.
             Wrapper_SetQSFPPageNumber(2)
-            byte_array = Wrapper_AccessDevice(V2QSFPID, 0, 0, 0, 0, 0, 0)
+            byte_array = Wrapper_AccessDevice(V2QSFPID, V2READ, 0, 0, 0, 0, 0)
             If (byte_array(256) <> &H1) Then
                 Label_StatusVal.Text = "READING DEVICE FAILED..."
                 Label_StatusVal.Refresh()
@@ -2384,7 +2384,7 @@ Public Class ZipAndEmailProj
                 Button_Send.Enabled = True
                 Return
             End If
-            For indexer = 0 To (256 - 1) Step 1
+            For indexer = 0 To 255
                 byte_array_128(indexer) = byte_array(indexer)
             Next
             IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFP_P2.bin"), byte_array_128)
@@ -2414,7 +2414,7 @@ Public Class ZipAndEmailProj
             ' the page 0 report is built, and the later full page 01h read happens only after
             ' parsing.
             Wrapper_SetQSFPPageNumber(1)
-            byte_array = Wrapper_AccessDevice(V2QSFPID, 0, 0, 0, &H8A, 0, 2)
+            byte_array = Wrapper_AccessDevice(V2QSFPID, V2READ, 0, 0, &H8A, 0, 2)
             If (byte_array(256) <> &H1) Then
                 Label_StatusVal.Text = "READING DEVICE FAILED..."
                 Label_StatusVal.Refresh()
@@ -2435,7 +2435,7 @@ Public Class ZipAndEmailProj
             ' before the lower page is read, or the page 01h data would be parsed as page 0.
             Wrapper_SetQSFPPageNumber(0)
             'Read lower page from device
-            byte_array = Wrapper_AccessDevice(V2QSFPID, 0, 0, 0, 0, 0, 0)
+            byte_array = Wrapper_AccessDevice(V2QSFPID, V2READ, 0, 0, 0, 0, 0)
             If (byte_array(256) <> &H1) Then
                 Label_StatusVal.Text = "READING DEVICE FAILED..."
                 Label_StatusVal.Refresh()
@@ -2453,7 +2453,7 @@ Public Class ZipAndEmailProj
                 Return
             End If
             QSFPDDParseStr = ParseQSFPDD(byte_array, QSFPDDByte0x8A, QSFPDDByte0x8B)
-            For indexer = 0 To (256 - 1) Step 1
+            For indexer = 0 To 255
                 byte_array_128(indexer) = byte_array(indexer)
             Next
             IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFPDD-A0.bin"), byte_array_128)
@@ -2485,7 +2485,7 @@ Public Class ZipAndEmailProj
             ' The full page 01h is read again here and saved as QSFPDD-A1.bin. The earlier
             ' two-byte read supplied only the media table selection.
             Wrapper_SetQSFPPageNumber(1)
-            byte_array = Wrapper_AccessDevice(V2QSFPID, 0, 0, 0, 0, 0, 0)
+            byte_array = Wrapper_AccessDevice(V2QSFPID, V2READ, 0, 0, 0, 0, 0)
             If (byte_array(256) <> &H1) Then
                 Label_StatusVal.Text = "READING DEVICE FAILED..."
                 Label_StatusVal.Refresh()
@@ -2493,7 +2493,7 @@ Public Class ZipAndEmailProj
                 Button_Send.Enabled = True
                 Return
             End If
-            For indexer = 0 To (256 - 1) Step 1
+            For indexer = 0 To 255
                 byte_array_128(indexer) = byte_array(indexer)
             Next
             IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFPDD-A1.bin"), byte_array_128)
@@ -2505,7 +2505,7 @@ Public Class ZipAndEmailProj
             ' Page 3 is read with the same arguments as the other pages and saved as
             ' QSFPDD-A3.bin.
             Wrapper_SetQSFPPageNumber(3)
-            byte_array = Wrapper_AccessDevice(V2QSFPID, 0, 0, 0, 0, 0, 0)
+            byte_array = Wrapper_AccessDevice(V2QSFPID, V2READ, 0, 0, 0, 0, 0)
             If (byte_array(256) <> &H1) Then
                 Label_StatusVal.Text = "READING DEVICE FAILED..."
                 Label_StatusVal.Refresh()
@@ -2513,7 +2513,7 @@ Public Class ZipAndEmailProj
                 Button_Send.Enabled = True
                 Return
             End If
-            For indexer = 0 To (256 - 1) Step 1
+            For indexer = 0 To 255
                 byte_array_128(indexer) = byte_array(indexer)
             Next
             IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFPDD-A3.bin"), byte_array_128)
