@@ -51,7 +51,7 @@ Public Class LicenseKey
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
 
-        Dim claimVal As Byte = 0
+        Dim fileCheckResult As Byte = 0
 
         'validate loaded file to write
         If strFileName = "" Then
@@ -60,32 +60,32 @@ Public Class LicenseKey
         End If
         ' Codes 1 to 7 each stop here with their own status text; any other value goes on to the
         ' warning step.
-        claimVal = Mainfrm.CheckFileAndLoadContents(strFileName)
-        If claimVal = 1 Then
+        fileCheckResult = Mainfrm.CheckFileAndLoadContents(strFileName)
+        If fileCheckResult = 1 Then
             'not dividable by 128
             Label_StatusMessage.Text = "Invalid file size..."
             Return
-        ElseIf claimVal = 2 Then
+        ElseIf fileCheckResult = 2 Then
             'no proper start for page
             Label_StatusMessage.Text = "Invalid page type..."
             Return
-        ElseIf claimVal = 3 Then
+        ElseIf fileCheckResult = 3 Then
             'contains address 256
             Label_StatusMessage.Text = "Exceeds address 255..."
             Return
-        ElseIf claimVal = 4 Then
+        ElseIf fileCheckResult = 4 Then
             'contains less than 128 bytes to write
             Label_StatusMessage.Text = "Incomplete bytes to write..."
             Return
-        ElseIf claimVal = 5 Then
+        ElseIf fileCheckResult = 5 Then
             'contains more pages than what the mem map allows
             Label_StatusMessage.Text = "Too many pages in file..."
             Return
-        ElseIf claimVal = 6 Then
+        ElseIf fileCheckResult = 6 Then
             'QSFP or QSFPDD start page has invalid start address
             Label_StatusMessage.Text = "Invalid QSFP or QSFPDD start address..."
             Return
-        ElseIf claimVal = 7 Then
+        ElseIf fileCheckResult = 7 Then
             'Password comp or custom password page has invalid value in custom flag byte
             Label_StatusMessage.Text = "Invalid custom password flag value..."
             Return
@@ -126,19 +126,19 @@ Public Class LicenseKey
 
     Private Sub Button_SelectFile_Click(sender As Object, e As EventArgs) Handles Button_SelectFile.Click
 
-        Dim [OF] As New OpenFileDialog()
+        Dim fileDialog As New OpenFileDialog()
 
-        [OF].Title = "Select Binary File"
-        [OF].InitialDirectory = "C:\"
-        [OF].Filter = "All files (*.*)|*.*|All files (*.*)|*.*"
-        [OF].FilterIndex = 2
-        [OF].RestoreDirectory = True
+        fileDialog.Title = "Select Binary File"
+        fileDialog.InitialDirectory = "C:\"
+        fileDialog.Filter = "All files (*.*)|*.*|All files (*.*)|*.*"
+        fileDialog.FilterIndex = 2
+        fileDialog.RestoreDirectory = True
 
-        If [OF].ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If fileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             ' Only an OK result replaces strFileName, so cancelling keeps the earlier choice for
             ' Button5.
-            strFileName = [OF].FileName
+            strFileName = fileDialog.FileName
             Label_SelectedFilePath.Text = Path.GetFileName(strFileName)
             ' The label is fixed at 175 px with ellipsis, so the full path is shown only in the
             ' tooltip.

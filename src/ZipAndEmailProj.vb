@@ -2031,11 +2031,11 @@ Public Class ZipAndEmailProj
         parsedstring = parsedstring & System.Environment.NewLine
 
         parsedstring = parsedstring & "210-210 D2-D2 1 MediaLaneInformation -- 0x" & QSFPDDbytes(210).ToString("X2") & " -- "
-        Dim MediaLaneone210() As String = {"[MediaLaneUnsupportedLane1]", "[MediaLaneUnsupportedLane2]", "[MediaLaneUnsupportedLane3]", "[MediaLaneUnsupportedLane4]", "[MediaLaneUnsupportedLane5]", "[MediaLaneUnsupportedLane6]", "[MediaLaneUnsupportedLane7]", "[MediaLaneUnsupportedLane8]"}
+        Dim MediaLaneInformation210() As String = {"[MediaLaneUnsupportedLane1]", "[MediaLaneUnsupportedLane2]", "[MediaLaneUnsupportedLane3]", "[MediaLaneUnsupportedLane4]", "[MediaLaneUnsupportedLane5]", "[MediaLaneUnsupportedLane6]", "[MediaLaneUnsupportedLane7]", "[MediaLaneUnsupportedLane8]"}
         ' Bit i marks lane i+1 as unsupported. For example, 0xF0 flags lanes 5 to 8.
         For i As Byte = 0 To 7
             If ((QSFPDDbytes(210) >> i) And 1) = 1 Then
-                parsedstring = parsedstring & " " & MediaLaneone210(i)
+                parsedstring = parsedstring & " " & MediaLaneInformation210(i)
             End If
         Next
         parsedstring = parsedstring & System.Environment.NewLine
@@ -2194,7 +2194,7 @@ Public Class ZipAndEmailProj
         Dim byte_array(256) As Byte 'this is the byte array that the dfu reads
         ' Holds 256 elements, and only its contents reach the files. Copying 0 to 255 into it
         ' drops the status byte, so every page file is exactly 256 bytes of page data.
-        Dim byte_array_128(255) As Byte 'this is the array which is written to the file
+        Dim file_byte_array(255) As Byte 'this is the array which is written to the file
         Dim indexer As Integer
         Dim SFPParseStr, QSFPParseStr, QSFPDDParseStr As String
         Dim QSFPDDByte0x8A, QSFPDDByte0x8B As Byte
@@ -2256,10 +2256,10 @@ Public Class ZipAndEmailProj
             ' the report.
             SFPParseStr = ParseSFP(byte_array)
             For indexer = 0 To 255
-                byte_array_128(indexer) = byte_array(indexer)
+                file_byte_array(indexer) = byte_array(indexer)
             Next
             ' WriteAllBytes replaces any file left by an earlier run under the same name.
-            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "SFP_A0.bin"), byte_array_128)
+            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "SFP_A0.bin"), file_byte_array)
             omessage.Subject = "SFP Diagnostics"
             Dim partnumber As String
             ' These offsets match the Vendor PN and Vendor SN fields decoded in ParseSFP.
@@ -2291,9 +2291,9 @@ Public Class ZipAndEmailProj
                 Return
             End If
             For indexer = 0 To 255
-                byte_array_128(indexer) = byte_array(indexer)
+                file_byte_array(indexer) = byte_array(indexer)
             Next
-            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "SFP_A2.bin"), byte_array_128)
+            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "SFP_A2.bin"), file_byte_array)
 
             'Zip files
             If File.Exists(Path.Combine(Path.GetTempPath(), "ModData.bin")) Then
@@ -2345,9 +2345,9 @@ Public Class ZipAndEmailProj
             End If
             QSFPParseStr = ParseQSFP(byte_array)
             For indexer = 0 To 255
-                byte_array_128(indexer) = byte_array(indexer)
+                file_byte_array(indexer) = byte_array(indexer)
             Next
-            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFP_P0.bin"), byte_array_128)
+            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFP_P0.bin"), file_byte_array)
 
             omessage.Subject = "QSFP Diagnostics"
 
@@ -2385,9 +2385,9 @@ Public Class ZipAndEmailProj
                 Return
             End If
             For indexer = 0 To 255
-                byte_array_128(indexer) = byte_array(indexer)
+                file_byte_array(indexer) = byte_array(indexer)
             Next
-            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFP_P2.bin"), byte_array_128)
+            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFP_P2.bin"), file_byte_array)
 
             'Zip files
             Using zip As ZipFile = New ZipFile()
@@ -2454,9 +2454,9 @@ Public Class ZipAndEmailProj
             End If
             QSFPDDParseStr = ParseQSFPDD(byte_array, QSFPDDByte0x8A, QSFPDDByte0x8B)
             For indexer = 0 To 255
-                byte_array_128(indexer) = byte_array(indexer)
+                file_byte_array(indexer) = byte_array(indexer)
             Next
-            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFPDD-A0.bin"), byte_array_128)
+            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFPDD-A0.bin"), file_byte_array)
 
             omessage.Subject = "QSFP-DD Diagnostics"
 
@@ -2494,9 +2494,9 @@ Public Class ZipAndEmailProj
                 Return
             End If
             For indexer = 0 To 255
-                byte_array_128(indexer) = byte_array(indexer)
+                file_byte_array(indexer) = byte_array(indexer)
             Next
-            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFPDD-A1.bin"), byte_array_128)
+            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFPDD-A1.bin"), file_byte_array)
 
             'Read advanced page
             For indexer = 0 To 256
@@ -2514,9 +2514,9 @@ Public Class ZipAndEmailProj
                 Return
             End If
             For indexer = 0 To 255
-                byte_array_128(indexer) = byte_array(indexer)
+                file_byte_array(indexer) = byte_array(indexer)
             Next
-            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFPDD-A3.bin"), byte_array_128)
+            IO.File.WriteAllBytes(Path.Combine(Path.GetTempPath(), "QSFPDD-A3.bin"), file_byte_array)
 
             'Zip files
             Using zip As ZipFile = New ZipFile()
@@ -2627,7 +2627,7 @@ Public Class ZipAndEmailProj
     ''' </summary>
     Private Sub ComboBox_ModuleSelect_DrawItem(sender As Object, e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox_ModuleSelect.DrawItem
 
-        Dim g As Brush = Brushes.White
+        Dim myBrush As Brush = Brushes.White
         Dim i As Integer
         ' An index of -1 means no item is being drawn, such as the edit area with no selection.
         ' Item 0 is drawn instead, so the list must never be empty.
@@ -2640,7 +2640,7 @@ Public Class ZipAndEmailProj
         ' DrawBackground paints the highlight for the selected item, and the white text is drawn
         ' over it.
         e.DrawBackground()
-        e.Graphics.DrawString(ComboBox_ModuleSelect.Items(i).ToString, e.Font, g, e.Bounds, StringFormat.GenericDefault)
+        e.Graphics.DrawString(ComboBox_ModuleSelect.Items(i).ToString, e.Font, myBrush, e.Bounds, StringFormat.GenericDefault)
         e.DrawFocusRectangle()
     End Sub
 
